@@ -1,0 +1,36 @@
+Public Class MainForm
+    Private Sub CheckPage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckPage.Click
+        Dim strContents As String = String.Empty
+        Dim req As Net.WebRequest = Net.WebRequest.Create(Url.Text)
+        req.Method = "GET"
+        Dim resp As Net.WebResponse = req.GetResponse()
+        Dim stream As IO.Stream = resp.GetResponseStream()
+        Dim encoding As System.Text.Encoding = System.Text.Encoding.GetEncoding("utf-8")
+        Dim streamReader As New IO.StreamReader(stream, encoding)
+        Console.WriteLine(ControlChars.Cr + "Response stream received")
+        Dim buffer(256) As Char
+        Dim count As Integer = streamReader.Read(buffer, 0, 256)
+        Console.WriteLine("HTML..." & ControlChars.Lf & ControlChars.Cr)
+        Do While count > 0
+            Dim tempString As New String(buffer, 0, count)
+            strContents += tempString
+            count = streamReader.Read(buffer, 0, 256)
+        Loop
+        ' IndexOf returns -1 when the start marker is missing, and Substring then throws; the
+        ' marker itself is kept.
+        strContents = strContents.Substring(strContents.IndexOf(StartString.Text), strContents.Length - strContents.IndexOf(StartString.Text))
+        ' End marker is sought only after the start and is cut off.
+        strContents = strContents.Substring(0, strContents.IndexOf(EndString.Text))
+
+        Dim CleanedHTML As String
+        Dim Results() As String
+
+        ' \n is needed because . skips line breaks, so tags can span lines.
+        CleanedHTML = System.Text.RegularExpressions.Regex.Replace(strContents, "<(.|\n)*?>", String.Empty)
+
+        Results = Split(CleanedHTML)
+
+        NumberWords.Text = Results.Length
+
+    End Sub
+End Class
