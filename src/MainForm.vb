@@ -28,7 +28,7 @@ Public Class MainForm
         ' \n is needed because . skips line breaks, so tags can span lines.
         CleanedHTML = System.Text.RegularExpressions.Regex.Replace(strContents, "<(.|\n)*?>", String.Empty)
 
-        Results = Split(CleanedHTML)
+        Results = CleanedHTML.Split(New Char() {" "c, ControlChars.Tab, ControlChars.Cr, ControlChars.Lf}, StringSplitOptions.RemoveEmptyEntries)
 
         NumberWords.Text = Results.Length
 

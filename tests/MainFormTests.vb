@@ -29,6 +29,8 @@ Public Class MainFormTests
                       "<div id=""VSProperty""><p>One <b" & vbLf & "class=""x"" title=""y"">two</b> three</p>" &
                       "<div class=""MNPPart""> words after the end</body></html>")
             Assert.Equal("3", form.Controls("NumberWords").Text)
+            CheckPage(form, "<div id=""VSProperty"">  One  two" & vbCrLf & "three" & vbTab & "four " & vbLf & "<div class=""MNPPart"">")
+            Assert.Equal("4", form.Controls("NumberWords").Text)
         End Using
     End Sub
 
