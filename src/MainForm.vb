@@ -1,9 +1,15 @@
 Public Class MainForm
     Private Sub CheckPage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckPage.Click
         Dim strContents As String = String.Empty
-        Dim req As Net.WebRequest = Net.WebRequest.Create(Url.Text)
-        req.Method = "GET"
-        Dim resp As Net.WebResponse = req.GetResponse()
+        Dim resp As Net.WebResponse
+        Try
+            Dim req As Net.WebRequest = Net.WebRequest.Create(Url.Text)
+            req.Method = "GET"
+            resp = req.GetResponse()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+            Exit Sub
+        End Try
         Dim stream As IO.Stream = resp.GetResponseStream()
         Dim encoding As System.Text.Encoding = System.Text.Encoding.GetEncoding("utf-8")
         Dim streamReader As New IO.StreamReader(stream, encoding)
@@ -16,10 +22,18 @@ Public Class MainForm
             strContents += tempString
             count = streamReader.Read(buffer, 0, 256)
         Loop
-        ' IndexOf returns -1 when the start marker is missing, and Substring then throws; the
-        ' marker itself is kept.
+        resp.Close()
+        ' The marker itself is kept.
+        If strContents.IndexOf(StartString.Text) < 0 Then
+            MsgBox("The page does not contain the start search string.", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
         strContents = strContents.Substring(strContents.IndexOf(StartString.Text), strContents.Length - strContents.IndexOf(StartString.Text))
         ' End marker is sought only after the start and is cut off.
+        If strContents.IndexOf(EndString.Text) < 0 Then
+            MsgBox("The page does not contain the end search string after the start search string.", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
         strContents = strContents.Substring(0, strContents.IndexOf(EndString.Text))
 
         Dim CleanedHTML As String

@@ -1,6 +1,7 @@
 Public Class MainFormTests
     ' Serves page once on 127.0.0.1, puts its URL into the shown form and clicks Check this page.
-    Private Shared Sub CheckPage(ByVal form As MainForm, ByVal page As String)
+    ' Gives the title of the message box that the click shows, or Nothing.
+    Private Shared Function CheckPage(ByVal form As MainForm, ByVal page As String) As String
         Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
         probe.Start()
         Dim url As String = "http://127.0.0.1:" & CType(probe.LocalEndpoint, Net.IPEndPoint).Port & "/"
@@ -16,11 +17,27 @@ Public Class MainFormTests
                     context.Response.Close()
                 End Sub)
             form.Controls("Url").Text = url & "page.html"
-            form.Show()
-            CType(form.Controls("CheckPage"), Button).PerformClick()
+            CheckPage = ClickCheckPage(form)
             serving.Wait()
         End Using
-    End Sub
+    End Function
+
+    ' Shows the form, clicks Check this page, and closes and gives the title of a message box it shows.
+    Private Shared Function ClickCheckPage(ByVal form As MainForm) As String
+        Dim shown As String = Nothing
+        Dim closer As New Timer() With {.Interval = 100}
+        AddHandler closer.Tick,
+            Sub()
+                For Each open As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                    If open IsNot form Then shown = open.Text : open.Close()
+                Next
+            End Sub
+        form.Show()
+        closer.Start()
+        CType(form.Controls("CheckPage"), Button).PerformClick()
+        closer.Dispose()
+        Return shown
+    End Function
 
     <Fact>
     Public Sub CountsTheWordsBetweenTheStartAndEndStrings()
@@ -35,9 +52,12 @@ Public Class MainFormTests
     End Sub
 
     <Fact>
-    Public Sub MissingStartStringRaisesAndLeavesTheCountAlone()
+    Public Sub MissingSearchStringsAndBadUrlsAreReportedAndLeaveTheCountAlone()
         Using form As New MainForm()
-            Assert.Throws(Of ArgumentOutOfRangeException)(Sub() CheckPage(form, "<html><body>no start here<div class=""MNPPart""></body></html>"))
+            Assert.NotNull(CheckPage(form, "<html><body>no start here<div class=""MNPPart""></body></html>"))
+            Assert.NotNull(CheckPage(form, "<html><body><div class=""MNPPart""><div id=""VSProperty"">no end after the start</body></html>"))
+            form.Controls("Url").Text = "not a url"
+            Assert.NotNull(ClickCheckPage(form))
             Assert.Equal("", form.Controls("NumberWords").Text)
         End Using
     End Sub
