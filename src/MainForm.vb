@@ -23,11 +23,11 @@ Public Class MainForm
             count = streamReader.Read(buffer, 0, 256)
         Loop
         resp.Close()
-        ' The marker itself is kept.
         If strContents.IndexOf(StartString.Text) < 0 Then
             MsgBox("The page does not contain the start search string.", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
+        ' The marker itself is kept.
         strContents = strContents.Substring(strContents.IndexOf(StartString.Text), strContents.Length - strContents.IndexOf(StartString.Text))
         ' End marker is sought only after the start and is cut off.
         If strContents.IndexOf(EndString.Text) < 0 Then
