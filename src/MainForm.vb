@@ -18,8 +18,7 @@ Public Class MainForm
         Dim count As Integer = streamReader.Read(buffer, 0, 256)
         Console.WriteLine("HTML..." & ControlChars.Lf & ControlChars.Cr)
         Do While count > 0
-            Dim tempString As New String(buffer, 0, count)
-            strContents += tempString
+            strContents += New String(buffer, 0, count)
             count = streamReader.Read(buffer, 0, 256)
         Loop
         resp.Close()
